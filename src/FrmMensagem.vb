@@ -1,0 +1,12 @@
+Public Class FrmMensagem
+    Private Sub BtnAtachar_Click(sender As Object, e As EventArgs) Handles BtnAtachar.Click
+        ' Only this exact success text exits the application; any other text closes just this
+        ' window.
+        If Label1.Text = "Banco Atachado com Sucesso!" Then
+            Application.Exit()
+        Else
+            Me.Close()
+        End If
+    End Sub
+
+End Class
