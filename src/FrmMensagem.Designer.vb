@@ -92,7 +92,6 @@ Partial Class FrmMensagem
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.AutoScroll = True
         Me.ClientSize = New System.Drawing.Size(906, 257)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Label8)

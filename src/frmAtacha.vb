@@ -191,18 +191,11 @@ Public Class frmAtacha
     End Sub
 
     ''' <summary>
-    ''' The default server is ".", so this branch runs only if the designer value is cleared.
-    ''' SalvarConfiguração then writes every field, overwriting all stored settings with the current
-    ''' control values.
+    ''' An empty saved server name becomes the machine's name; SalvarConfiguração then writes every
+    ''' field, which now holds the values just loaded.
     ''' </summary>
     Private Sub Atacha_Banco_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If TextBoxNomeServidor.Text = "" Then
-            TextBoxNomeServidor.Text = My.Computer.Name
-            SalvarConfiguração()
-        End If
-
-        ' Saved settings are loaded after the check above, so they replace the designer defaults;
-        ' an empty saved server name leaves the box empty.
+        ' Saved settings replace the designer defaults.
         CheckBoxAtacharAutomatico.Checked = My.Settings.Atachar_ao_Executar
         TxtCaminhoBancoMDF.Text = My.Settings.Caminho_MDF
         TxtCaminhoBancoLDF.Text = My.Settings.Caminho_LDF
@@ -213,6 +206,11 @@ Public Class frmAtacha
         TextBoxNomeBancoConexao.Text = My.Settings.NomeBancoConexao
         ComboBoxAutenticacao.Text = My.Settings.Autenticacao
         CheckBoxAbrirJanela.Checked = My.Settings.Nao_Mostrar_Janela
+
+        If TextBoxNomeServidor.Text = "" Then
+            TextBoxNomeServidor.Text = My.Computer.Name
+            SalvarConfiguração()
+        End If
 
         ' Runs only after the saved paths and credentials are loaded, so the automatic attach uses
         ' the stored configuration.

@@ -28,9 +28,13 @@ Public Class WaitForm
 
     Public Sub WaitStop()
         ' *****************************************************
-        ' Força o encerramento da thread
+        ' Fecha o formulário na sua thread, que então termina
         ' *****************************************************
-        tFrmAguarde.Abort()
+        Try
+            frmTemp.Invoke(New MethodInvoker(AddressOf frmTemp.Close))
+        Catch ex As Exception
+        End Try
+        tFrmAguarde.Join()
     End Sub
 
     Public WriteOnly Property Title As String
