@@ -216,6 +216,8 @@ Public Class frmAtacha
         ' the stored configuration.
         If CheckBoxAtacharAutomatico.Checked = True Then
             BtnAtachar.PerformClick()
+            ' Hidden only once the form has been shown, since Load runs before that.
+            If CheckBoxAbrirJanela.Checked And FrmMensagem.Label1.Text = "Banco Atachado com Sucesso!" Then BeginInvoke(New MethodInvoker(AddressOf Hide))
         End If
     End Sub
 
