@@ -195,6 +195,10 @@ Public Class frmAtacha
     ''' field, which now holds the values just loaded.
     ''' </summary>
     Private Sub Atacha_Banco_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' The X stands over Panel1; Mono stacks it below until it is moved back and to the front.
+        ButtonFechar.SendToBack()
+        ButtonFechar.BringToFront()
+
         ' Saved settings replace the designer defaults.
         CheckBoxAtacharAutomatico.Checked = My.Settings.Atachar_ao_Executar
         TxtCaminhoBancoMDF.Text = My.Settings.Caminho_MDF

@@ -107,16 +107,19 @@ Public Class TesteJanela
     Public Sub X_fecha_a_janela_e_encerra_o_programa()
         Global.AtachaBanco.My.Settings.Atachar_ao_Executar = False
         Global.AtachaBanco.My.Settings.Save()
-        Dim programa As New Threading.Thread(Sub() Global.AtachaBanco.My.MyApplication.Main(New String() {}))
+        Dim programa As New Threading.Thread(Sub() Global.AtachaBanco.My.MyApplication.Main(New String() {})) With {.IsBackground = True}
         programa.Start()
         Dim frm = Esperar(Of Global.AtachaBanco.frmAtacha)()
-        frm.Invoke(New MethodInvoker(AddressOf frm.ButtonFechar.PerformClick))
+        ' A real click, as a user's: the X must stand above the panel it overlaps.
+        Threading.Thread.Sleep(1000)
+        Dim ponto = CType(frm.Invoke(Function() frm.ButtonFechar.PointToScreen(New Drawing.Point(20, 15))), Drawing.Point)
+        Process.Start("xdotool", "mousemove " & ponto.X & " " & ponto.Y & " click 1").WaitForExit()
         Assert.True(programa.Join(5000))
     End Sub
 
     <Fact>
     Public Sub Exemplo_mostra_a_tela_de_espera_e_Escape_encerra()
-        Dim exemplo As New Threading.Thread(AddressOf Program.Main)
+        Dim exemplo As New Threading.Thread(AddressOf Program.Main) With {.IsBackground = True}
         exemplo.Start()
         Dim f = Esperar(Of FrmWait)()
         Assert.True(f.Visible)
