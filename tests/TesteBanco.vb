@@ -12,11 +12,7 @@ Public Class TesteBanco
         Global.AtachaBanco.My.Forms.FrmMensagem = Nothing
         Dim frm = Global.AtachaBanco.My.Forms.frmAtacha
         frm.Show()
-        Preencher(frm, "Loja" & Guid.NewGuid().ToString("N"))
-        Return frm
-    End Function
-
-    Private Shared Sub Preencher(frm As Global.AtachaBanco.frmAtacha, nome As String)
+        Dim nome = "Loja" & Guid.NewGuid().ToString("N")
         frm.TextBoxNomeServidor.Text = Servidor
         frm.ComboBoxAutenticacao.SelectedIndex = 1
         frm.TextBoxLoginSql.Text = "sa"
@@ -25,7 +21,8 @@ Public Class TesteBanco
         frm.TxtCaminhoBancoMDF.Text = Arquivo(nome & ".mdf")
         frm.TxtCaminhoBancoLDF.Text = Arquivo(nome & "_Log.ldf")
         frm.TextBoxNomeBancoConexao.Text = nome
-    End Sub
+        Return frm
+    End Function
 
     Private Shared Function Arquivo(nome As String) As String
         Dim caminho = Path.Combine(Path.GetTempPath(), nome)
