@@ -21,7 +21,7 @@ Public Class frmAtacha
         If ComboBoxAutenticacao.Text = "Autenticação do SQL Server" Then
             ' The catalog is master because the attach and detach procedures run there, not inside
             ' the target database.
-            connectionstring_Sql = "Data Source=" & TextBoxNomeServidor.Text & ";Initial Catalog=master;Persist Security Info=false;User ID=" & TextBoxLoginSql.Text & ";Password=" & TextBoxSenhaSql.Text
+            connectionstring_Sql = (New SqlConnectionStringBuilder With {.DataSource = TextBoxNomeServidor.Text, .InitialCatalog = "master", .PersistSecurityInfo = False, .UserID = TextBoxLoginSql.Text, .Password = TextBoxSenhaSql.Text}).ConnectionString
         Else
             connectionstring_Sql = "Data Source=" & TextBoxNomeServidor.Text & ";Initial Catalog=master;Integrated Security=True"
         End If
@@ -42,8 +42,8 @@ Public Class frmAtacha
             cmd.ExecuteNonQuery()
             FrmMensagem.Show()
             FrmMensagem.Label1.Text = "Banco Atachado com Sucesso!"
-            ' Starts the main application only after the attach succeeded. Only SqlException is
-            ' handled below, so an error from Process.Start reaches the caller.
+            ' Starts the main application only after the attach succeeded. An error from
+            ' Process.Start, such as a missing file, is added to the success message.
             Process.Start("C:\Fornecedor\Aplicativo\Aplicativo.EXE")
         Catch ex As SqlException
             If TextBoxNomeServidor.Text = "" Then
@@ -51,6 +51,10 @@ Public Class frmAtacha
             End If
             FrmMensagem.Show()
             FrmMensagem.Label1.Text = "Falha ao atachar Banco de Dados " & ex.Message.ToString
+        Catch ex As ComponentModel.Win32Exception
+            FrmMensagem.Label1.Text &= " " & ex.Message
+        Finally
+            conn.Close()
         End Try
     End Sub
 
@@ -62,7 +66,7 @@ Public Class frmAtacha
         End If
 
         If ComboBoxAutenticacao.Text = "Autenticação do SQL Server" Then
-            connectionstring_Sql = "Data Source=" & TextBoxNomeServidor.Text & ";Initial Catalog=master;Persist Security Info=false;User ID=" & TextBoxLoginSql.Text & ";Password=" & TextBoxSenhaSql.Text
+            connectionstring_Sql = (New SqlConnectionStringBuilder With {.DataSource = TextBoxNomeServidor.Text, .InitialCatalog = "master", .PersistSecurityInfo = False, .UserID = TextBoxLoginSql.Text, .Password = TextBoxSenhaSql.Text}).ConnectionString
         Else
             connectionstring_Sql = "Data Source=" & TextBoxNomeServidor.Text & ";Initial Catalog=master;Integrated Security=True"
         End If
@@ -71,7 +75,7 @@ Public Class frmAtacha
             conn.ConnectionString = connectionstring_Sql
             conn.Open()
             cmd = New SqlCommand(sql, conn)
-        Catch er As SqlException
+        Catch er As Exception
             FrmMensagem.Show()
             FrmMensagem.Label1.Text = "Falha ao desatachar Banco de Dados " & er.Message.ToString
             Return
@@ -84,7 +88,8 @@ Public Class frmAtacha
         Catch ex As SqlException
             FrmMensagem.Show()
             FrmMensagem.Label1.Text = "Falha ao desatachar Banco de Dados " & ex.Message.ToString
-
+        Finally
+            conn.Close()
         End Try
     End Sub
 
@@ -98,7 +103,7 @@ Public Class frmAtacha
         If ComboBoxAutenticacao.Text = "Autenticação do SQL Server" Then
             ' The catalog is the database under test, so Open itself fails when the database is
             ' missing or the login cannot enter it.
-            connectionstring_Sql = "Data Source=" & TextBoxNomeServidor.Text & ";Initial Catalog=" & TextBoxNomeBancoConexao.Text & ";Persist Security Info=false;User ID=" & TextBoxLoginSql.Text & ";Password=" & TextBoxSenhaSql.Text
+            connectionstring_Sql = (New SqlConnectionStringBuilder With {.DataSource = TextBoxNomeServidor.Text, .InitialCatalog = TextBoxNomeBancoConexao.Text, .PersistSecurityInfo = False, .UserID = TextBoxLoginSql.Text, .Password = TextBoxSenhaSql.Text}).ConnectionString
         Else
             connectionstring_Sql = "Data Source=" & TextBoxNomeServidor.Text & ";Initial Catalog=" & TextBoxNomeBancoConexao.Text & ";Integrated Security=True"
         End If
@@ -113,7 +118,8 @@ Public Class frmAtacha
             MsgBox("Conexão Realizada com Sucesso!", MsgBoxStyle.Information, "Executa instrução")
         Catch ex As SqlException
             MessageBox.Show("Conexão não realizada! " & ex.Message.ToString, "Mensagem ExecuteSQL!", MessageBoxButtons.OK, MessageBoxIcon.Error)
-
+        Finally
+            conn.Close()
         End Try
     End Sub
 
@@ -219,7 +225,7 @@ Public Class frmAtacha
         ' Runs only after the saved paths and credentials are loaded, so the automatic attach uses
         ' the stored configuration.
         If CheckBoxAtacharAutomatico.Checked = True Then
-            BtnAtachar.PerformClick()
+            AtachaBanco()
             ' Hidden only once the form has been shown, since Load runs before that.
             If CheckBoxAbrirJanela.Checked And FrmMensagem.Label1.Text = "Banco Atachado com Sucesso!" Then BeginInvoke(New MethodInvoker(AddressOf Hide))
         End If
@@ -282,6 +288,11 @@ Public Class frmAtacha
 
             ' On cancel both path boxes keep their previous values.
             If ofd.ShowDialog() <> DialogResult.OK Then Return
+            ' A log file picked with the ldf filter fills only the log box.
+            If ofd.FileName.ToLower.EndsWith(".ldf") Then
+                TxtCaminhoBancoLDF.Text = ofd.FileName
+                Return
+            End If
             TxtCaminhoBancoMDF.Text = ofd.FileName
 
             TxtCaminhoBancoLDF.Text = ofd.FileName

@@ -1,5 +1,6 @@
 Public Class TesteBanco
     Const Servidor = "127.0.0.1,14331"
+    Const Aplicativo = "/Fornecedor/Aplicativo/Aplicativo.EXE"
 
     Shared Sub New()
         Call New SqlServer.Servidor(14331, "sa", "segredo").Iniciar()
@@ -42,6 +43,18 @@ Public Class TesteBanco
             Assert.Equal("Banco Atachado com Sucesso!", Mensagem())
             frm.BtnAtachar.PerformClick()
             Assert.StartsWith("Falha ao atachar Banco de Dados Database '" & frm.TxtNomeBancoAtachar.Text & "' already exists.", Mensagem())
+
+            ' Without the vendor's program the attach still succeeds, and its message says why it did not start.
+            File.Move(Aplicativo, Aplicativo & ".fora")
+            Try
+                frm.TxtNomeBancoAtachar.Text &= "b"
+                frm.TxtCaminhoBancoMDF.Text = Arquivo(frm.TxtNomeBancoAtachar.Text & ".mdf")
+                frm.TxtCaminhoBancoLDF.Text = Arquivo(frm.TxtNomeBancoAtachar.Text & "_Log.ldf")
+                frm.BtnAtachar.PerformClick()
+                Assert.StartsWith("Banco Atachado com Sucesso! ", Mensagem())
+            Finally
+                File.Move(Aplicativo & ".fora", Aplicativo)
+            End Try
 
             frm.TextBoxNomeServidor.Text = ""
             Assert.Equal({"Mensagem ExecuteSQL!: Falha ao atachar Banco de Dados"}, Fechando(AddressOf frm.BtnAtachar.PerformClick))
@@ -93,6 +106,8 @@ Public Class TesteBanco
         Try
             frm.BtnAtachar.PerformClick()
             Assert.Equal({"Executa instrução: Conexão Realizada com Sucesso!"}, Fechando(AddressOf frm.BtnTestarConexao.PerformClick))
+            Dim conn = CType(GetType(Global.AtachaBanco.frmAtacha).GetField("conn", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), SqlClient.SqlConnection)
+            Assert.Equal(ConnectionState.Closed, conn.State)
             frm.TextBoxNomeBancoConexao.Text = "Nenhum"
             Assert.StartsWith("Mensagem Testa Conexao!: Cannot open database ""Nenhum"" requested by the login.", Fechando(AddressOf frm.BtnTestarConexao.PerformClick).Single())
         Finally
