@@ -288,7 +288,7 @@ Public Class frmAtacha
 
             ' On cancel both path boxes keep their previous values.
             If ofd.ShowDialog() <> DialogResult.OK Then Return
-            ' A log file picked with the ldf filter fills only the log box.
+            ' A picked log file (.ldf) fills only the log box.
             If ofd.FileName.ToLower.EndsWith(".ldf") Then
                 TxtCaminhoBancoLDF.Text = ofd.FileName
                 Return
