@@ -25,7 +25,7 @@ Partial Class FrmMensagem
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmMensagem))
         Me.Label1 = New System.Windows.Forms.Label()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
-        Me.BtnAtachar = New System.Windows.Forms.Button()
+        Me.BtnOK = New System.Windows.Forms.Button()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.Button1 = New System.Windows.Forms.Button()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -51,18 +51,18 @@ Partial Class FrmMensagem
         Me.PictureBox1.TabIndex = 48
         Me.PictureBox1.TabStop = False
         '
-        'BtnAtachar
+        'BtnOK
         '
-        Me.BtnAtachar.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.BtnAtachar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.BtnAtachar.ForeColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
-        Me.BtnAtachar.Location = New System.Drawing.Point(660, 197)
-        Me.BtnAtachar.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.BtnAtachar.Name = "BtnAtachar"
-        Me.BtnAtachar.Size = New System.Drawing.Size(182, 47)
-        Me.BtnAtachar.TabIndex = 49
-        Me.BtnAtachar.Text = "&OK"
-        Me.BtnAtachar.UseVisualStyleBackColor = False
+        Me.BtnOK.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.BtnOK.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnOK.ForeColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.BtnOK.Location = New System.Drawing.Point(660, 197)
+        Me.BtnOK.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.BtnOK.Name = "BtnOK"
+        Me.BtnOK.Size = New System.Drawing.Size(182, 47)
+        Me.BtnOK.TabIndex = 49
+        Me.BtnOK.Text = "&OK"
+        Me.BtnOK.UseVisualStyleBackColor = False
         '
         'Label8
         '
@@ -95,7 +95,7 @@ Partial Class FrmMensagem
         Me.ClientSize = New System.Drawing.Size(906, 257)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Label8)
-        Me.Controls.Add(Me.BtnAtachar)
+        Me.Controls.Add(Me.BtnOK)
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.Label1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
@@ -111,7 +111,7 @@ Partial Class FrmMensagem
 
     Friend WithEvents Label1 As Label
     Friend WithEvents PictureBox1 As PictureBox
-    Friend WithEvents BtnAtachar As Button
+    Friend WithEvents BtnOK As Button
     Friend WithEvents Label8 As Label
     Friend WithEvents Button1 As Button
 End Class

@@ -1,5 +1,5 @@
 Public Class FrmMensagem
-    Private Sub BtnAtachar_Click(sender As Object, e As EventArgs) Handles BtnAtachar.Click
+    Private Sub BtnOK_Click(sender As Object, e As EventArgs) Handles BtnOK.Click
         ' Only this exact success text exits the application; any other text closes just this
         ' window.
         If Label1.Text = "Banco Atachado com Sucesso!" Then

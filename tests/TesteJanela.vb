@@ -81,14 +81,14 @@ Public Class TesteJanela
         msg = Global.AtachaBanco.My.Forms.FrmMensagem
         msg.Label1.Text = "Falha ao atachar Banco de Dados x"
         msg.Show()
-        msg.BtnAtachar.PerformClick()
+        msg.BtnOK.PerformClick()
         Assert.True(msg.IsDisposed)
         Assert.True(frm.Visible)
 
         msg = Global.AtachaBanco.My.Forms.FrmMensagem
         msg.Label1.Text = "Banco Atachado com Sucesso!"
         msg.Show()
-        msg.BtnAtachar.PerformClick()
+        msg.BtnOK.PerformClick()
         Assert.True(frm.IsDisposed)
     End Sub
 
