@@ -44,7 +44,7 @@ Partial Class frmAtacha
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.BtnBuscarBanco = New System.Windows.Forms.Button()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
-        Me.CheckBoxAbrirJanela = New System.Windows.Forms.CheckBox()
+        Me.CheckBoxNaoMostrarJanela = New System.Windows.Forms.CheckBox()
         Me.ButtonFechar = New System.Windows.Forms.Button()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.Label8 = New System.Windows.Forms.Label()
@@ -299,16 +299,16 @@ Partial Class frmAtacha
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "Conexão"
         '
-        'CheckBoxAbrirJanela
+        'CheckBoxNaoMostrarJanela
         '
-        Me.CheckBoxAbrirJanela.AutoSize = True
-        Me.CheckBoxAbrirJanela.Location = New System.Drawing.Point(543, 52)
-        Me.CheckBoxAbrirJanela.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.CheckBoxAbrirJanela.Name = "CheckBoxAbrirJanela"
-        Me.CheckBoxAbrirJanela.Size = New System.Drawing.Size(380, 21)
-        Me.CheckBoxAbrirJanela.TabIndex = 39
-        Me.CheckBoxAbrirJanela.Text = "Não Mostrar essa Janela se o Banco atachar corretamente"
-        Me.CheckBoxAbrirJanela.UseVisualStyleBackColor = True
+        Me.CheckBoxNaoMostrarJanela.AutoSize = True
+        Me.CheckBoxNaoMostrarJanela.Location = New System.Drawing.Point(543, 52)
+        Me.CheckBoxNaoMostrarJanela.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.CheckBoxNaoMostrarJanela.Name = "CheckBoxNaoMostrarJanela"
+        Me.CheckBoxNaoMostrarJanela.Size = New System.Drawing.Size(380, 21)
+        Me.CheckBoxNaoMostrarJanela.TabIndex = 39
+        Me.CheckBoxNaoMostrarJanela.Text = "Não Mostrar essa Janela se o Banco atachar corretamente"
+        Me.CheckBoxNaoMostrarJanela.UseVisualStyleBackColor = True
         '
         'ButtonFechar
         '
@@ -369,7 +369,7 @@ Partial Class frmAtacha
         Me.Panel1.Controls.Add(Me.GroupBox2)
         Me.Panel1.Controls.Add(Me.BtnDestacha)
         Me.Panel1.Controls.Add(Me.Label8)
-        Me.Panel1.Controls.Add(Me.CheckBoxAbrirJanela)
+        Me.Panel1.Controls.Add(Me.CheckBoxNaoMostrarJanela)
         Me.Panel1.Controls.Add(Me.GroupBox1)
         Me.Panel1.Location = New System.Drawing.Point(0, 2)
         Me.Panel1.Name = "Panel1"
@@ -460,7 +460,7 @@ Partial Class frmAtacha
     Friend WithEvents ComboBoxAutenticacao As ComboBox
     Friend WithEvents GroupBox1 As GroupBox
     Friend WithEvents GroupBox2 As GroupBox
-    Friend WithEvents CheckBoxAbrirJanela As CheckBox
+    Friend WithEvents CheckBoxNaoMostrarJanela As CheckBox
     Friend WithEvents ButtonFechar As Button
     Friend WithEvents StatusStrip1 As StatusStrip
     Friend WithEvents Label8 As Label

@@ -184,7 +184,7 @@ Public Class frmAtacha
         My.Settings.Senha_Sql = TextBoxSenhaSql.Text
         My.Settings.NomeBancoConexao = TextBoxNomeBancoConexao.Text
         My.Settings.Autenticacao = ComboBoxAutenticacao.Text
-        My.Settings.Nao_Mostrar_Janela = CheckBoxAbrirJanela.Checked
+        My.Settings.Nao_Mostrar_Janela = CheckBoxNaoMostrarJanela.Checked
 
 
         My.Settings.Save()
@@ -215,7 +215,7 @@ Public Class frmAtacha
         TextBoxSenhaSql.Text = My.Settings.Senha_Sql
         TextBoxNomeBancoConexao.Text = My.Settings.NomeBancoConexao
         ComboBoxAutenticacao.Text = My.Settings.Autenticacao
-        CheckBoxAbrirJanela.Checked = My.Settings.Nao_Mostrar_Janela
+        CheckBoxNaoMostrarJanela.Checked = My.Settings.Nao_Mostrar_Janela
 
         If TextBoxNomeServidor.Text = "" Then
             TextBoxNomeServidor.Text = My.Computer.Name
@@ -227,7 +227,7 @@ Public Class frmAtacha
         If CheckBoxAtacharAutomatico.Checked = True Then
             AtachaBanco()
             ' Hidden only once the form has been shown, since Load runs before that.
-            If CheckBoxAbrirJanela.Checked And FrmMensagem.Label1.Text = "Banco Atachado com Sucesso!" Then BeginInvoke(New MethodInvoker(AddressOf Hide))
+            If CheckBoxNaoMostrarJanela.Checked And FrmMensagem.Label1.Text = "Banco Atachado com Sucesso!" Then BeginInvoke(New MethodInvoker(AddressOf Hide))
         End If
     End Sub
 

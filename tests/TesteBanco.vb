@@ -67,7 +67,7 @@ Public Class TesteBanco
     Public Sub Atacha_ao_executar_e_nao_mostra_a_janela_so_no_sucesso()
         Dim frm = Formulario()
         frm.CheckBoxAtacharAutomatico.Checked = True
-        frm.CheckBoxAbrirJanela.Checked = True
+        frm.CheckBoxNaoMostrarJanela.Checked = True
         frm.SalvarConfiguração()
         frm.Close()
         For Each sucesso In {True, False}
